@@ -166,6 +166,7 @@ Partial Friend Class FormA
     End Sub
 
 	Private Sub HScroll4_Change(ByVal newScrollValue As Integer)
+        HScroll4_Scroll_Renamed(newScrollValue)
     End Sub
 
     Private Sub HScroll4_Scroll_Renamed(ByVal newScrollValue As Integer)
@@ -218,6 +219,11 @@ Partial Friend Class FormA
 	Public Sub mnuopen_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuopen.Click
         ' This runs Command3's routine, which opens the save dialog.
         Command3_Click(Command3, New System.EventArgs())
+	End Sub
+
+	Public Sub mnuExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuExit.Click
+		' Closing runs FormA_Closed, which saves the window's position.
+		Me.Close()
 	End Sub
 
 	Public Sub mnuRD_Popup(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuRD.Popup
