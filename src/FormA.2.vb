@@ -76,6 +76,162 @@ Partial Friend Class FormA
 
     End Sub
 
+    ''' <summary>
+    ''' Draws the piece with the given code by moving the pen. A tile is a distance of 1 and heights
+    ''' are in tiles; up is negative, since z grows down the screen. The heading grows clockwise on
+    ''' the screen, so left turns take a negative angle. Banks are in degrees, right positive.
+    ''' </summary>
+    Public Sub getData(ByVal piece As Byte)
+        Dim q As Double = pi / 2
+        Select Case piece
+            Case &H0 To &H3, &H12 To &H15, &H34 To &H37, &H44, &H63, &H64, &H70 To &H72, &H75, &H78, &H84, &HAC, &HAD, &HB6, &HBB To &HBE, &HC7, &HC8, &HD3, &HD4
+                step_Renamed(1, 0, 0)
+            Case &H20
+                step_Renamed(1, 0, -22.5)
+            Case &H21
+                step_Renamed(1, 0, 22.5)
+            Case &H4, &H45
+                step_Renamed(1, -0.5, 0)
+            Case &H5, &H46, &H7C, &H80, &H82
+                step_Renamed(1, -2, 0)
+            Case &H6, &H9, &H18 To &H1B, &H47, &H4A
+                step_Renamed(1, -0.25, 0)
+            Case &H7, &H8, &H48, &H49
+                step_Renamed(1, -1.25, 0)
+            Case &H3E, &H3F, &HC5
+                step_Renamed(1, -1, 0)
+            Case &H43, &H7D, &H7E
+                step_Renamed(0, -1, 0)
+            Case &HA, &H4B
+                step_Renamed(1, 0.5, 0)
+            Case &HB, &H4C, &H81, &H83
+                step_Renamed(1, 2, 0)
+            Case &HC, &HF, &H1C To &H1F, &H4D, &H50
+                step_Renamed(1, 0.25, 0)
+            Case &HD, &HE, &H4E, &H4F
+                step_Renamed(1, 1.25, 0)
+            Case &H40, &H41, &HC6, &HD7
+                step_Renamed(1, 1, 0)
+            Case &H7F, &HD6
+                step_Renamed(0, 1, 0)
+            Case &H8D, &H9E To &HA1, &HAA, &HAB
+                step_Renamed(Math.Sqrt(2), 0, 0)
+            Case &H8E
+                step_Renamed(Math.Sqrt(2), -0.5, 0)
+            Case &H8F
+                step_Renamed(Math.Sqrt(2), -2, 0)
+            Case &H90, &H93, &HA2 To &HA5
+                step_Renamed(Math.Sqrt(2), -0.25, 0)
+            Case &H91, &H92
+                step_Renamed(Math.Sqrt(2), -1.25, 0)
+            Case &H9A, &H9B
+                step_Renamed(Math.Sqrt(2), -1, 0)
+            Case &H94
+                step_Renamed(Math.Sqrt(2), 0.5, 0)
+            Case &H95
+                step_Renamed(Math.Sqrt(2), 2, 0)
+            Case &H96, &H99, &HA6 To &HA9
+                step_Renamed(Math.Sqrt(2), 0.25, 0)
+            Case &H97, &H98
+                step_Renamed(Math.Sqrt(2), 1.25, 0)
+            Case &H9C, &H9D
+                step_Renamed(Math.Sqrt(2), 1, 0)
+            Case &H10, &H51
+                turn(2.5, -q, 0, 0)
+            Case &H11, &H52
+                turn(2.5, q, 0, 0)
+            Case &H16
+                turn(2.5, -q, 0, -22.5)
+            Case &H17
+                turn(2.5, q, 0, 22.5)
+            ' Sloped turns and the quarter helices rise as a 25 slope over their length.
+            Case &H22, &H6A
+                turn(2.5, -q, -1.25 * q, 0)
+            Case &H23, &H6B
+                turn(2.5, q, -1.25 * q, 0)
+            Case &H24, &H6C
+                turn(2.5, -q, 1.25 * q, 0)
+            Case &H25, &H6D
+                turn(2.5, q, 1.25 * q, 0)
+            Case &H66
+                turn(2.5, -q, -1.25 * q, -22.5)
+            Case &H67
+                turn(2.5, q, -1.25 * q, 22.5)
+            Case &H68
+                turn(2.5, -q, 1.25 * q, -22.5)
+            Case &H69
+                turn(2.5, q, 1.25 * q, 22.5)
+            Case &H2A, &H55
+                turn(1.5, -q, 0, 0)
+            Case &H2B, &H56
+                turn(1.5, q, 0, 0)
+            Case &H2C
+                turn(1.5, -q, 0, -22.5)
+            Case &H2D
+                turn(1.5, q, 0, 22.5)
+            ' Corkscrews turn a quarter as they climb or fall.
+            Case &H2E, &H3A, &HB2, &HC1
+                turn(1.5, -q, -0.75 * q, 0)
+            Case &H2F, &H3B, &HB3, &HC2
+                turn(1.5, q, -0.75 * q, 0)
+            Case &H30, &H3C, &HB4, &HC3
+                turn(1.5, -q, 0.75 * q, 0)
+            Case &H31, &H3D, &HB5, &HC4
+                turn(1.5, q, 0.75 * q, 0)
+            Case &H32
+                turn(0.5, -q, 0, 0)
+            Case &H33
+                turn(0.5, q, 0, 0)
+            Case &H5F
+                turn(0.5, -q, -q, 0)
+            Case &H60
+                turn(0.5, q, -q, 0)
+            Case &H61
+                turn(0.5, -q, q, 0)
+            Case &H62
+                turn(0.5, q, q, 0)
+            ' 1/8 turns are an eighth of the D5 circle.
+            Case &H85, &H87, &H89, &H8B
+                turn(2.5, -q / 2, 0, 0)
+            Case &H86, &H88, &H8A, &H8C
+                turn(2.5, q / 2, 0, 0)
+            Case &H57
+                turn(1.5, -pi, -1, -22.5)
+            Case &H58
+                turn(1.5, pi, -1, 22.5)
+            Case &H59
+                turn(1.5, -pi, 1, -22.5)
+            Case &H5A
+                turn(1.5, pi, 1, 22.5)
+            Case &H5B
+                turn(2.5, -pi, -1, -22.5)
+            Case &H5C
+                turn(2.5, pi, -1, 22.5)
+            Case &H5D
+                turn(2.5, -pi, 1, -22.5)
+            Case &H5E
+                turn(2.5, pi, 1, 22.5)
+            ' S bends, vertical loops and barrel rolls end a tile to the side, facing the same way.
+            Case &H26, &H28, &H53, &HAE, &HB0
+                turn(1.5, -q / 2, 0, 0)
+                turn(1.5, q / 2, 0, 0)
+            Case &H27, &H29, &H54, &HAF, &HB1
+                turn(1.5, q / 2, 0, 0)
+                turn(1.5, -q / 2, 0, 0)
+            ' Half loops end higher or lower, facing back the way they came.
+            Case &H38, &HB7, &HB8, &HBF
+                step_Renamed(1, -3, 0)
+                rotate(pi)
+            Case &H39, &HB9, &HBA, &HC0
+                step_Renamed(1, 3, 0)
+                rotate(pi)
+            Case &HD5
+                rotate(pi)
+            ' Ride bases, shops, the kiosk, mini golf holes, FF and the codes without a name draw
+            ' nothing.
+        End Select
+    End Sub
+
     Private Sub Check2_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
 
         direction = 0
