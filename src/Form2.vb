@@ -26,35 +26,35 @@ Friend Class Form2
 	
 	Private Sub chkcol2_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkcol2.CheckStateChanged
 		
-		If List1.SelectedIndex <> System.Windows.Forms.ListBox.NoMatches Then
+		If List2.SelectedIndex <> System.Windows.Forms.ListBox.NoMatches Then
 			' Packs the flags into one byte: Lift 128, Inverted 64, Color 1-3 32, Color 2-3 16,
 			' plus the brake/booster value in the low four bits. E.g. Lift, Color 1-3 and boost 3
 			' give 128 + 32 + 3 = 163.
-			VB6.SetItemData(List1, List1.SelectedIndex, CInt(CDbl(chkLift.CheckState) * 128 + CDbl(chkInv.CheckState) * 64 + CDbl(chkcolor1.CheckState) * 32 + CDbl(chkcol2.CheckState) * 16 + CDbl(txtboost.Text)))
+			VB6.SetItemData(List2, List2.SelectedIndex, CInt(CDbl(chkLift.CheckState) * 128 + CDbl(chkInv.CheckState) * 64 + CDbl(chkcolor1.CheckState) * 32 + CDbl(chkcol2.CheckState) * 16 + CDbl(txtboost.Text)))
 		End If
 		
 	End Sub
 	
 	Private Sub chkcolor1_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkcolor1.CheckStateChanged
 		
-		If List1.SelectedIndex <> System.Windows.Forms.ListBox.NoMatches Then
-			VB6.SetItemData(List1, List1.SelectedIndex, CInt(CDbl(chkLift.CheckState) * 128 + CDbl(chkInv.CheckState) * 64 + CDbl(chkcolor1.CheckState) * 32 + CDbl(chkcol2.CheckState) * 16 + CDbl(txtboost.Text)))
+		If List2.SelectedIndex <> System.Windows.Forms.ListBox.NoMatches Then
+			VB6.SetItemData(List2, List2.SelectedIndex, CInt(CDbl(chkLift.CheckState) * 128 + CDbl(chkInv.CheckState) * 64 + CDbl(chkcolor1.CheckState) * 32 + CDbl(chkcol2.CheckState) * 16 + CDbl(txtboost.Text)))
 		End If
 		
 	End Sub
 	
 	Private Sub chkInv_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkInv.CheckStateChanged
 		
-		If List1.SelectedIndex <> System.Windows.Forms.ListBox.NoMatches Then
-			VB6.SetItemData(List1, List1.SelectedIndex, CInt(CDbl(chkLift.CheckState) * 128 + CDbl(chkInv.CheckState) * 64 + CDbl(chkcolor1.CheckState) * 32 + CDbl(chkcol2.CheckState) * 16 + CDbl(txtboost.Text)))
+		If List2.SelectedIndex <> System.Windows.Forms.ListBox.NoMatches Then
+			VB6.SetItemData(List2, List2.SelectedIndex, CInt(CDbl(chkLift.CheckState) * 128 + CDbl(chkInv.CheckState) * 64 + CDbl(chkcolor1.CheckState) * 32 + CDbl(chkcol2.CheckState) * 16 + CDbl(txtboost.Text)))
 		End If
 		
 	End Sub
 	
 	Private Sub chkLift_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkLift.CheckStateChanged
 		
-		If List1.SelectedIndex <> System.Windows.Forms.ListBox.NoMatches Then
-			VB6.SetItemData(List1, List1.SelectedIndex, CInt(CDbl(chkLift.CheckState) * 128 + CDbl(chkInv.CheckState) * 64 + CDbl(chkcolor1.CheckState) * 32 + CDbl(chkcol2.CheckState) * 16 + CDbl(txtboost.Text)))
+		If List2.SelectedIndex <> System.Windows.Forms.ListBox.NoMatches Then
+			VB6.SetItemData(List2, List2.SelectedIndex, CInt(CDbl(chkLift.CheckState) * 128 + CDbl(chkInv.CheckState) * 64 + CDbl(chkcolor1.CheckState) * 32 + CDbl(chkcol2.CheckState) * 16 + CDbl(txtboost.Text)))
 		End If
 		
 	End Sub
@@ -101,9 +101,10 @@ Friend Class Form2
 	
 	Private Sub List1_DoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles List1.DoubleClick
 		
-		List2.Items.Insert(List2.SelectedIndex, VB6.GetItemString(List1, List1.SelectedIndex))
+		Dim insertAt As Integer = List2.SelectedIndex
+		List2.Items.Insert(insertAt, VB6.GetItemString(List1, List1.SelectedIndex))
 		' A newly inserted piece starts with all flags clear.
-		VB6.SetItemData(List2, List2.SelectedIndex - 1, 0)
+		VB6.SetItemData(List2, insertAt, 0)
 		
 	End Sub
 	
@@ -114,15 +115,17 @@ Friend Class Form2
 	End Sub
 	
 	Private Sub List2_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles List2.SelectedIndexChanged
+		' Removing the selected piece leaves no selection.
+		If List2.SelectedIndex = System.Windows.Forms.ListBox.NoMatches Then Exit Sub
 		Dim pieceBits As bits
 		pieceBits = hexToBin(VB6.GetItemData(List2, List2.SelectedIndex))
+		' Low four bits give the brake/booster value, 0 to 15. E.g. bits 1,0,1,1 give 8 + 2 + 1 =
+		' 11. It is set first, since each check box below stores the flags with it.
+		txtboost.Text = CStr(8 * pieceBits.E + 4 * pieceBits.F + 2 * pieceBits.G + pieceBits.H)
 		chkLift.CheckState = CShort(pieceBits.a)
 		chkInv.CheckState = CShort(pieceBits.b)
 		chkcolor1.CheckState = CShort(pieceBits.C)
 		chkcol2.CheckState = CShort(pieceBits.D)
-		' Low four bits give the brake/booster value, 0 to 15. E.g. bits 1,0,1,1 give 8 + 2 + 1 =
-		' 11.
-		txtboost.Text = CStr(8 * pieceBits.E + 4 * pieceBits.F + 2 * pieceBits.G + pieceBits.H)
 		
 	End Sub
 	
