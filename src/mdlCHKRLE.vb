@@ -236,8 +236,9 @@ Module mdlCHKRLE
 		Dim bytTemp(126) As Byte
 		locat = 0
 		
-		' open file
+		' open file, after removing any old one: binary mode would leave its longer tail in place
         On Error Resume Next
+        Kill(strFileName)
         mintFileNum = FreeFile()
 		FileOpen(mintFileNum, strFileName, OpenMode.Binary)
 		chkReset()
