@@ -33,7 +33,6 @@ Partial Friend Class FormA
         ' One cross-tie per whole unit of accumulated distance; the remainder carries into the
         ' next call.
         Do While dist >= 1
-            Picture1.ForeColor = System.Drawing.Color.Red
             Picture1.CreateGraphics.DrawLine(pen1, endx + CInt(scaler * Math.Sin(-direction) * Math.Cos(CDbl(bank) * pi / 180) / 4), endy + CInt(scaler * Math.Cos(direction) * Math.Cos(CDbl(bank) * pi / 180) / 4 * Math.Cos(VScroll2.Value / 100)) + CInt(scaler * Math.Sin(CDbl(bank)) * Math.Sin(VScroll2.Value / 100) / 4), endx + CInt(scaler * -Math.Sin(-direction) * Math.Cos(CDbl(bank) * pi / 180) / 4), endy + CInt(scaler * -Math.Cos(direction) * Math.Cos(CDbl(bank) * pi / 180) / 4 * Math.Cos(VScroll2.Value / 100)) + CInt(scaler * -Math.Sin(CDbl(bank)) * Math.Sin(VScroll2.Value / 100) / 4))
             dist = dist - 1
             sup = sup + 1

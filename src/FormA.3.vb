@@ -197,7 +197,6 @@ Partial Friend Class FormA
 		midy = Int(Picture1.ClientRectangle.Height / 2)
 		size_Renamed = CInt(Picture1.ClientRectangle.Width / 50)
 
-		Picture1.ForeColor = System.Drawing.ColorTranslator.FromOle(RGB(200, 200, 200))
 		' Lines start half a cell from the centre, so the centre falls between two lines. A width
 		' of 500 gives cells of 10 and lines at midx plus or minus 5, 15, 25 and so on.
 		For a = size_Renamed / 2 To midx Step size_Renamed

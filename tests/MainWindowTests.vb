@@ -75,6 +75,18 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub TheRedrawnTrackAndGridStayOnScreen()
+        Dim red As Func(Of Drawing.Color, Boolean) = Function(c) c.R > 200 AndAlso c.G < 80 AndAlso c.B < 80
+        Dim green As Func(Of Drawing.Color, Boolean) = Function(c) c.G > 100 AndAlso c.R < 80 AndAlso c.B < 80
+        Scroll(window.HScroll1, 150)
+        Assert.True(PixelsShown(window.Picture1, red) > 100)
+        window.Check1.Checked = True
+        Scroll(window.HScroll1, 160)
+        Assert.True(PixelsShown(window.Picture1, red) > 100)
+        Assert.True(PixelsShown(window.Picture1, green) > 1000)
+    End Sub
+
+    <Fact>
     Public Sub SelectingAPieceShowsItsOffsetAndFlags()
         window.Command2.PerformClick()
         window.List1.SelectedIndex = 3

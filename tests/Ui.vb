@@ -59,6 +59,19 @@ Module Ui
         Raise(bar, "OnScroll", New ScrollEventArgs(ScrollEventType.EndScroll, value))
     End Sub
 
+    ''' <summary>Counts the pixels of a control that match, as the screen shows them once pending paints are done.</summary>
+    Function PixelsShown(ByVal target As Control, ByVal match As Func(Of Drawing.Color, Boolean)) As Integer
+        For i = 1 To 10
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Next
+        Dim area = target.RectangleToScreen(target.ClientRectangle)
+        Using shot As New Drawing.Bitmap(area.Width, area.Height), canvas = Drawing.Graphics.FromImage(shot)
+            canvas.CopyFromScreen(area.Location, Drawing.Point.Empty, area.Size)
+            Return Enumerable.Range(0, area.Width * area.Height).Count(Function(i) match(shot.GetPixel(i Mod area.Width, i \ area.Width)))
+        End Using
+    End Function
+
     Function Field(ByVal owner As Object, ByVal name As String) As Object
         Dim type As Type = owner.GetType()
         Do Until type.GetField(name, Hidden) IsNot Nothing
