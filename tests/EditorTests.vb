@@ -63,6 +63,7 @@ Public Class EditorTests
         Assert.Equal({True, False, True, False}, {editor.chkLift.Checked, editor.chkInv.Checked, editor.chkcolor1.Checked, editor.chkcol2.Checked})
         Assert.Equal("3", editor.txtboost.Text)
         editor.List2.SelectedIndex = 1
+        Assert.Equal({0, 0, &H80, &HA3, 0, 0, &H10, 0}, Flags())
         Raise(editor.chkLift, "OnClick", EventArgs.Empty)
         Raise(editor.chkcolor1, "OnClick", EventArgs.Empty)
         editor.List2.SelectedIndex = 6
