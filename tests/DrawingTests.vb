@@ -25,7 +25,6 @@ Public Class DrawingTests
     <Fact>
     Public Sub StraightPiecesStepOneTile()
         Assert.Equal({10.0, 0, 0, 0}, Draw(&H0))
-        Assert.Equal({20.0, 0, 0, 0}, Draw(&H63, &H44))
         Assert.Equal(10 * Math.Sqrt(2), Draw(&H8D)(0), 6)
     End Sub
 

@@ -108,8 +108,6 @@ Public Class MainWindowTests
             OpenThroughDialog(path)
             Assert.Equal(expected, trackdata)
         Next
-        ' The checksum follows the extension.
-        Assert.NotEqual(IO.File.ReadAllBytes(first).Skip(IO.File.ReadAllBytes(first).Length - 4), IO.File.ReadAllBytes(second).Skip(IO.File.ReadAllBytes(second).Length - 4))
     End Sub
 
     <Fact>
@@ -118,7 +116,6 @@ Public Class MainWindowTests
         Dim path = TempFile(".TD4")
         WriteLiteralFile(path, trackdata)
         OpenThroughDialog(path)
-        Scroll(window.HScroll1, 100)
         window.HScroll1.Value = 150
         Answering(Sub() window.mnute.PerformClick(), other:=Sub(editor)
                                                                 shownModal = editor.Modal

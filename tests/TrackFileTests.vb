@@ -1,11 +1,6 @@
 ' The track file format: run-length data then a four-byte checksum chosen by the extension.
 Public Class TrackFileTests
 
-    Private Shared Function Trailer(ByVal path As String) As Byte()
-        Dim bytes = IO.File.ReadAllBytes(path)
-        Return bytes.Skip(bytes.Length - 4).ToArray()
-    End Function
-
     <Fact>
     Public Sub TheChecksumFollowsTheExtension()
         ' The single byte 01 is written as 00 01, which leaves a checksum of 8 before the type constant.

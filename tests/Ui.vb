@@ -121,6 +121,8 @@ Module Ui
 
     ''' <summary>The main window as Main starts it, shown.</summary>
     Function ShowMainWindow() As FormA
+        ' An error in an event handler fails the test instead of waiting in the toolkit's error dialog.
+        Application.SetUnhandledExceptionMode(UnhandledExceptionMode.ThrowException)
         Dim window As New FormA()
         window.Show()
         Application.DoEvents()
