@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ' Drives the program as its user does: clicks, scrolls and the modal windows that it opens.
 Module Ui
 
