@@ -71,11 +71,7 @@ Module Ui
     End Function
 
     Function Field(ByVal owner As Object, ByVal name As String) As Object
-        Dim type As Type = owner.GetType()
-        Do Until type.GetField(name, Hidden) IsNot Nothing
-            type = type.BaseType
-        Loop
-        Return type.GetField(name, Hidden).GetValue(owner)
+        Return owner.GetType().GetField(name, Hidden).GetValue(owner)
     End Function
 
     Sub SetField(ByVal owner As Object, ByVal name As String, ByVal value As Object)
