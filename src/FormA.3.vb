@@ -77,6 +77,8 @@ Partial Friend Class FormA
 		Form2.DefInstance.Text = "Editing " & CommonDialog1.FileName
 		' The dialog is modal, so the redraw below runs only after it closes and shows its edits.
 		Form2.DefInstance.ShowDialog()
+		' Closing a modal dialog only hides it; disposing it makes the next Edit load the track anew.
+		Form2.DefInstance.Dispose()
         VScroll1_Scroll_Renamed(0)
 	End Sub
 

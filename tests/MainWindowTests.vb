@@ -113,17 +113,25 @@ Public Class MainWindowTests
     <Fact>
     Public Sub EditOpensTheEditorModallyThenRedraws()
         Dim shownModal As Boolean
+        Dim firstPiece As String = Nothing
         Dim path = TempFile(".TD4")
         WriteLiteralFile(path, trackdata)
         OpenThroughDialog(path)
         window.HScroll1.Value = 150
-        Answering(Sub() window.mnute.PerformClick(), other:=Sub(editor)
-                                                                shownModal = editor.Modal
-                                                                editor.Close()
-                                                            End Sub)
+        Dim editAndClose = Sub() Answering(Sub() window.mnute.PerformClick(), other:=Sub(editor)
+                                                                                         shownModal = editor.Modal
+                                                                                         firstPiece = CType(editor, Form2).List2.Items(0).ToString()
+                                                                                         editor.Close()
+                                                                                     End Sub)
+        editAndClose()
         Assert.True(shownModal)
         Assert.Equal(150, Field(window, "midx"))
-        Form2.DefInstance.Dispose()
+        ' Editing another file shows that file's pieces.
+        trackdata(196) = 1
+        WriteLiteralFile(path, trackdata)
+        OpenThroughDialog(path)
+        editAndClose()
+        Assert.Equal("01 end station ", firstPiece)
     End Sub
 
     <Fact>
