@@ -22,6 +22,8 @@ Partial Friend Class FormA
         Picture1.CreateGraphics().Clear(System.Drawing.Color.White)
         List1.Items.Clear()
         x = 0
+        y = 0
+        z = 0
         Dim i As Long
         If Option2.Checked = True Then
             ' Pieces sit on every other byte from 196, or from 56 when Option2 is off. The entry

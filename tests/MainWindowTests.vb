@@ -45,8 +45,11 @@ Public Class MainWindowTests
     Public Sub RedrawListsThePiecesUpToTheEndPiece()
         window.Command2.PerformClick()
         Assert.Equal({"02 begin station ", "00 flat ", "06 flat to 25 up ", "04 25 up ", "09 25 up to flat ", "2B R quarter turn D3 ", "0A 25 down ", "FF END OF TRACK"}, window.List1.Items.Cast(Of String)())
-        ' The right turn leaves the pen heading down the screen.
+        ' The right turn leaves the pen heading down the screen; a second redraw ends where the first did.
         Assert.Equal(Math.PI / 2, Field(window, "direction"), 3)
+        Dim firstEnd = {Field(window, "x"), Field(window, "y"), Field(window, "z")}
+        window.Command2.PerformClick()
+        Assert.Equal(firstEnd, {Field(window, "x"), Field(window, "y"), Field(window, "z")})
         window.Option1.Checked = True
         window.Command2.PerformClick()
         Assert.Equal({"10 L quarter turn D5 ", "FF END OF TRACK"}, window.List1.Items.Cast(Of String)())
