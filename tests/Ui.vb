@@ -16,11 +16,11 @@ Module Ui
             Sub()
                 For Each window As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible AndAlso Not seen.Contains(f)).ToArray()
                     seen.Add(window)
-                    Dim controls = AllControls(window)
                     If window.GetType().Name = "MessageBoxForm" Then
                         messages.Add(Field(window, "msgbox_text"))
                         window.Close()
                     ElseIf window.GetType().Name = "DialogForm" Then
+                        Dim controls = AllControls(window)
                         controls.First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown).Text = names.Dequeue()
                         CType(controls.First(Function(c) TypeOf c Is Button AndAlso (c.Text = "Open" OrElse c.Text = "Save")), Button).PerformClick()
                     Else
