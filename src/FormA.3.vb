@@ -54,8 +54,9 @@ Partial Friend Class FormA
 	End Sub
 
     Private Sub Command3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command3.Click
-        ' Action 2 opens the control's Save As dialog.
+        ' Action 2 opens the control's Save As dialog; a cancelled dialog leaves no file name.
         CommonDialog1.Action = 2
+        If CommonDialog1.FileName = "" Then Exit Sub
         ' The writer gets a separate 8058-byte copy of bytes 0 to 8057, so nothing it does to its
         ' array reaches trackdata.
         Dim temparray(8057) As Byte
@@ -64,7 +65,11 @@ Partial Friend Class FormA
             temparray(x) = trackdata(x)
         Next x
         Dim fileName As String = CommonDialog1.FileName
+        On Error GoTo SaveFailed
         writeRLEFile(fileName, temparray)
+        Exit Sub
+SaveFailed:
+        MsgBox("Track file not saved: " & Err.Description, MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation)
     End Sub
 
 	Private Sub Command3_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Command3.MouseMove

@@ -236,23 +236,27 @@ Module mdlCHKRLE
 		Dim bytTemp(126) As Byte
 		locat = 0
 		
-		' open file, after removing any old one: binary mode would leave its longer tail in place
+		' open file, after removing any old one: binary mode would leave its longer tail in place.
+		' A file that cannot be opened raises its error to the caller.
         On Error Resume Next
         Kill(strFileName)
+        On Error GoTo 0
         mintFileNum = FreeFile()
 		FileOpen(mintFileNum, strFileName, OpenMode.Binary)
+		' The encoder below reads before its buffer when one last byte is left; that error is passed over.
+        On Error Resume Next
 		chkReset()
 		
 		' Set up input and output streams for the byte arrays.
 		' Read from bytToEncode(0) to bytToEncode(uboundInput)
-		Dim uboundInput As Short
+		Dim uboundInput As Integer
 		uboundInput = UBound(bytToEncode)
 		
 		
 		' Implement forward and backward counters to show the current and
 		' last-read location in bytToEncode()
 		Dim forwardCount As Short
-		Dim backCount As Short
+		Dim backCount As Integer
 		forwardCount = 0
 		backCount = 0
 		

@@ -138,6 +138,13 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub ACancelledSaveWritesNothingAndAFailedOneSaysSo()
+        Assert.Empty(Answering(Sub() window.Command3.PerformClick(), {Nothing}))
+        Dim messages = Answering(Sub() window.Command3.PerformClick(), {IO.Path.Combine(TempFile(""), "x.TD4")})
+        Assert.StartsWith("Track file not saved", Assert.Single(messages))
+    End Sub
+
+    <Fact>
     Public Sub TheEditorMenuWarnsWithNoTrackLoaded()
         Dim messages = Answering(Sub() window.mnute.PerformClick())
         Assert.Equal({"Track file must be loaded first"}, messages)

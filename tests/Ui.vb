@@ -5,7 +5,8 @@ Module Ui
 
     ''' <summary>
     ''' Runs action and answers each window that it opens: a file dialog gets the next of fileNames and is
-    ''' confirmed, a message box is closed and its text returned, any other form is handed to other.
+    ''' confirmed (cancelled where that name is Nothing), a message box is closed and its text returned, any
+    ''' other form is handed to other.
     ''' </summary>
     Function Answering(ByVal action As Action, Optional ByVal fileNames As String() = Nothing, Optional ByVal other As Action(Of Form) = Nothing) As List(Of String)
         Dim messages As New List(Of String)
@@ -21,8 +22,10 @@ Module Ui
                         window.Close()
                     ElseIf window.GetType().Name = "DialogForm" Then
                         Dim controls = AllControls(window)
-                        controls.First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown).Text = names.Dequeue()
-                        CType(controls.First(Function(c) TypeOf c Is Button AndAlso (c.Text = "Open" OrElse c.Text = "Save")), Button).PerformClick()
+                        Dim name = names.Dequeue()
+                        controls.First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown).Text = name
+                        Dim answers = If(name Is Nothing, {"Cancel"}, {"Open", "Save"})
+                        CType(controls.First(Function(c) TypeOf c Is Button AndAlso answers.Contains(c.Text)), Button).PerformClick()
                     Else
                         other(window)
                     End If
