@@ -244,11 +244,12 @@ Partial Friend Class FormA
 
         On Error GoTo Error1
 
-        ' Action 1 shows the file-open dialog.
+        ' Action 1 shows the file-open dialog. A cancelled dialog leaves no file name, which cannot
+        ' be opened, so Edit is enabled only once a file has been read.
         CommonDialog1.Action = 1
 
-        Command4.Enabled = True
         readRLEFile(CommonDialog1.FileName, trackdata, trackdata.Length)
+        Command4.Enabled = True
 
 Error1:
 

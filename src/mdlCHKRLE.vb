@@ -163,11 +163,12 @@ Module mdlCHKRLE
 		Dim intInCount As Integer
 		locat = 0
 		
-		' open file, pass through and discard checksums
-        On Error Resume Next
+		' open file, pass through and discard checksums. A file that cannot be opened raises its
+		' error to the caller.
         intOutCount = 0
         mintFileNum = FreeFile()
 		FileOpen(mintFileNum, strFileName, OpenMode.Binary)
+        On Error Resume Next
 		
 		' look for "give the next X data bytes as they are"
         ' then for "place X copies of the next data byte"
