@@ -188,9 +188,10 @@ SaveFailed:
         ' Selecting a piece turns the grid on for the next redraw.
         Check1.CheckState = 1
         ' The label shows the selected piece's byte offset; its flag byte is the next one. Index 3
-        ' gives offset 202 and flags at 203. This always counts from 196, whatever Option2 says.
-        lblind.Text = 196 + 2 * List1.SelectedIndex
-        Dim bitform As bits = hexToBin(trackdata(196 + 2 * List1.SelectedIndex + 1))
+        ' gives offset 202 and flags at 203, or 62 and 63 when the list was read from byte 56.
+        Dim first As Integer = IIf(Option2.Checked, 196, 56)
+        lblind.Text = first + 2 * List1.SelectedIndex
+        Dim bitform As bits = hexToBin(trackdata(first + 2 * List1.SelectedIndex + 1))
         chkLift.CheckState = bitform.a
         chkInv.CheckState = bitform.b
         chkcolor1.CheckState = bitform.C

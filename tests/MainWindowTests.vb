@@ -97,6 +97,13 @@ Public Class MainWindowTests
         Assert.Equal({CheckState.Checked, CheckState.Unchecked, CheckState.Checked, CheckState.Unchecked},
                      {window.chkLift.CheckState, window.chkInv.CheckState, window.chkcolor1.CheckState, window.chkcol2.CheckState})
         Assert.Equal("3", window.txtboost.Text)
+        ' Read from byte 56, the first piece and its flags stand at 56 and 57.
+        trackdata(57) = &H80
+        window.Option1.Checked = True
+        window.Command2.PerformClick()
+        window.List1.SelectedIndex = 0
+        Assert.Equal("56", window.lblind.Text)
+        Assert.True(window.chkLift.Checked)
     End Sub
 
     <Fact>
