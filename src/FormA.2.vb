@@ -28,12 +28,13 @@ Partial Friend Class FormA
         endx = midx + x
         endy = midy + y + z
 
-        Picture1.CreateGraphics.DrawLine(pen1, startx, starty, endx, endy)
+        Dim canvas As System.Drawing.Graphics = Picture1.CreateGraphics()
+        canvas.DrawLine(pen1, startx, starty, endx, endy)
 
         ' One cross-tie per whole unit of accumulated distance; the remainder carries into the
         ' next call.
         Do While dist >= 1
-            Picture1.CreateGraphics.DrawLine(pen1, endx + CInt(scaler * Math.Sin(-direction) * Math.Cos(CDbl(bank) * pi / 180) / 4), endy + CInt(scaler * Math.Cos(direction) * Math.Cos(CDbl(bank) * pi / 180) / 4 * Math.Cos(VScroll2.Value / 100)) + CInt(scaler * Math.Sin(CDbl(bank)) * Math.Sin(VScroll2.Value / 100) / 4), endx + CInt(scaler * -Math.Sin(-direction) * Math.Cos(CDbl(bank) * pi / 180) / 4), endy + CInt(scaler * -Math.Cos(direction) * Math.Cos(CDbl(bank) * pi / 180) / 4 * Math.Cos(VScroll2.Value / 100)) + CInt(scaler * -Math.Sin(CDbl(bank)) * Math.Sin(VScroll2.Value / 100) / 4))
+            canvas.DrawLine(pen1, endx + CInt(scaler * Math.Sin(-direction) * Math.Cos(CDbl(bank) * pi / 180) / 4), endy + CInt(scaler * Math.Cos(direction) * Math.Cos(CDbl(bank) * pi / 180) / 4 * Math.Cos(VScroll2.Value / 100)) + CInt(scaler * Math.Sin(CDbl(bank) * pi / 180) * Math.Sin(VScroll2.Value / 100) / 4), endx + CInt(scaler * -Math.Sin(-direction) * Math.Cos(CDbl(bank) * pi / 180) / 4), endy + CInt(scaler * -Math.Cos(direction) * Math.Cos(CDbl(bank) * pi / 180) / 4 * Math.Cos(VScroll2.Value / 100)) + CInt(scaler * -Math.Sin(CDbl(bank) * pi / 180) * Math.Sin(VScroll2.Value / 100) / 4))
             dist = dist - 1
             sup = sup + 1
         Loop
@@ -44,10 +45,13 @@ Partial Friend Class FormA
             If z < 0 Then
                 Dim l As Integer
                 l = VB.Int(z)
-                Picture1.CreateGraphics.DrawLine(pen2, endx, endy, endx, endy - l)
+                canvas.DrawLine(pen2, endx, endy, endx, endy - l)
             End If
             sup = sup - 4
         Loop
+        canvas.Dispose()
+        pen1.Dispose()
+        pen2.Dispose()
 
     End Sub
 
@@ -64,8 +68,8 @@ Partial Friend Class FormA
         frac = System.Math.Abs(radius * angle)
 
         Dim r As Short
-        ' Assigning to Short rounds to the nearest whole segment count.
-        r = frac / res
+        ' Assigning to Short rounds to the nearest whole segment count, at least one.
+        r = System.Math.Max(1, frac / res)
         ' Rotating r times by angle / r turns the full angle, with r - 1 steps between.
         rotate(angle / r)
         For i = 1 To r - 1

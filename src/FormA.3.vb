@@ -205,19 +205,23 @@ SaveFailed:
 		Dim objpen As New System.Drawing.Pen(System.Drawing.Color.Green, 1)
 		midx = Int(Picture1.ClientRectangle.Width / 2)
 		midy = Int(Picture1.ClientRectangle.Height / 2)
-		size_Renamed = CInt(Picture1.ClientRectangle.Width / 50)
+		' At least 1, so a picture narrower than 25 pixels still steps through its lines.
+		size_Renamed = System.Math.Max(1, CInt(Picture1.ClientRectangle.Width / 50))
 
 		' Lines start half a cell from the centre, so the centre falls between two lines. A width
 		' of 500 gives cells of 10 and lines at midx plus or minus 5, 15, 25 and so on.
+		Dim canvas As System.Drawing.Graphics = Picture1.CreateGraphics()
 		For a = size_Renamed / 2 To midx Step size_Renamed
-            Picture1.CreateGraphics().DrawLine(objpen, midx - a, 0, midx - a, Picture1.ClientRectangle.Height)
-            Picture1.CreateGraphics().DrawLine(objpen, midx + a, 0, midx + a, Picture1.ClientRectangle.Height)
+            canvas.DrawLine(objpen, midx - a, 0, midx - a, Picture1.ClientRectangle.Height)
+            canvas.DrawLine(objpen, midx + a, 0, midx + a, Picture1.ClientRectangle.Height)
 		Next a
 
 		For a = size_Renamed / 2 To midy Step size_Renamed
-            Picture1.CreateGraphics().DrawLine(objpen, 0, midy - a, Picture1.ClientRectangle.Width, midy - a)
-            Picture1.CreateGraphics().DrawLine(objpen, 0, midy + a, Picture1.ClientRectangle.Width, midy + a)
+            canvas.DrawLine(objpen, 0, midy - a, Picture1.ClientRectangle.Width, midy - a)
+            canvas.DrawLine(objpen, 0, midy + a, Picture1.ClientRectangle.Width, midy + a)
 		Next a
+		canvas.Dispose()
+		objpen.Dispose()
 	End Sub
 
 	Public Sub mnuopen_Popup(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuopen.Popup

@@ -48,6 +48,25 @@ Public Class DrawingTests
         Assert.Equal(Math.PI / 2, right(3), 6)
         Assert.InRange(right(1), 23 * Math.Cos(0.5), 25 * Math.Cos(0.5))
         Assert.Equal(Math.PI, Draw(&H33, &H2B)(3), 6)
+        ' A resolution coarser than the turn still turns it, in one segment.
+        SetField(window, "res", 4.0)
+        window.getData(&H33)
+        Assert.Equal(1.5 * Math.PI, Field(window, "direction"), 6)
+    End Sub
+
+    <Fact>
+    Public Sub BanksTiltTheCrossTiesByDegrees()
+        Settle()
+        SetField(window, "midx", 100)
+        SetField(window, "midy", 100)
+        Draw()
+        SetField(window, "scaler", 100)
+        window.VScroll2.Value = 157
+        window.getData(&H21)
+        ' Seen from the side, the tie at the end of the R bank leans 100 / 4 * sin 22.5 degrees = 10 pixels each way.
+        Using shot = Screenshot(window.Picture1)
+            Assert.Equal(21, Enumerable.Range(80, 41).Count(Function(y) shot.GetPixel(200, y).R > 200 AndAlso shot.GetPixel(200, y).G < 80))
+        End Using
     End Sub
 
     <Fact>

@@ -87,6 +87,11 @@ Public Class MainWindowTests
         Scroll(window.HScroll1, 160)
         Assert.True(PixelsShown(window.Picture1, red) > 100)
         Assert.True(PixelsShown(window.Picture1, green) > 1000)
+        ' A picture under 25 pixels wide, as a narrow window leaves it, still draws its grid.
+        window.Picture1.Width = 20
+        Settle()
+        Scroll(window.HScroll1, 0)
+        Assert.True(PixelsShown(window.Picture1, green) > 0)
     End Sub
 
     <Fact>

@@ -62,15 +62,28 @@ Module Ui
 
     ''' <summary>Counts the pixels of a control that match, as the screen shows them once pending paints are done.</summary>
     Function PixelsShown(ByVal target As Control, ByVal match As Func(Of Drawing.Color, Boolean)) As Integer
+        Using shot = Screenshot(target)
+            Return Enumerable.Range(0, shot.Width * shot.Height).Count(Function(i) match(shot.GetPixel(i Mod shot.Width, i \ shot.Width)))
+        End Using
+    End Function
+
+    ''' <summary>Lets pending paints and other window messages run.</summary>
+    Sub Settle()
         For i = 1 To 10
             Application.DoEvents()
             Threading.Thread.Sleep(20)
         Next
+    End Sub
+
+    ''' <summary>A control's client area as the screen shows it once pending paints are done.</summary>
+    Function Screenshot(ByVal target As Control) As Drawing.Bitmap
+        Settle()
         Dim area = target.RectangleToScreen(target.ClientRectangle)
-        Using shot As New Drawing.Bitmap(area.Width, area.Height), canvas = Drawing.Graphics.FromImage(shot)
+        Dim shot As New Drawing.Bitmap(area.Width, area.Height)
+        Using canvas = Drawing.Graphics.FromImage(shot)
             canvas.CopyFromScreen(area.Location, Drawing.Point.Empty, area.Size)
-            Return Enumerable.Range(0, area.Width * area.Height).Count(Function(i) match(shot.GetPixel(i Mod area.Width, i \ area.Width)))
         End Using
+        Return shot
     End Function
 
     Function Field(ByVal owner As Object, ByVal name As String) As Object
