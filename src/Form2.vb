@@ -102,14 +102,21 @@ Friend Class Form2
 	Private Sub List1_DoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles List1.DoubleClick
 		
 		Dim insertAt As Integer = List2.SelectedIndex
+		' A piece is added before the selected one, so nothing is added with none selected.
+		If insertAt = System.Windows.Forms.ListBox.NoMatches Then Exit Sub
 		List2.Items.Insert(insertAt, VB6.GetItemString(List1, List1.SelectedIndex))
 		' A newly inserted piece starts with all flags clear.
 		VB6.SetItemData(List2, insertAt, 0)
+		' The selection may now be the new piece at the same index, which raises no change, so the
+		' check boxes are set again for whichever piece is selected.
+		List2_SelectedIndexChanged(List2, New System.EventArgs())
 		
 	End Sub
 	
 	Private Sub List2_DoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles List2.DoubleClick
 		
+		' A double-click below the pieces leaves none selected.
+		If List2.SelectedIndex = System.Windows.Forms.ListBox.NoMatches Then Exit Sub
 		List2.Items.RemoveAt(List2.SelectedIndex)
 		
 	End Sub
@@ -131,8 +138,8 @@ Friend Class Form2
 	
 	Private Sub UpDown1_Change()
 		
-		If List1.SelectedIndex <> System.Windows.Forms.ListBox.NoMatches Then
-			VB6.SetItemData(List1, List1.SelectedIndex, CInt(CDbl(chkLift.CheckState) * 128 + CDbl(chkInv.CheckState) * 64 + CDbl(chkcolor1.CheckState) * 32 + CDbl(chkcol2.CheckState) * 16 + CDbl(txtboost.Text)))
+		If List2.SelectedIndex <> System.Windows.Forms.ListBox.NoMatches Then
+			VB6.SetItemData(List2, List2.SelectedIndex, CInt(CDbl(chkLift.CheckState) * 128 + CDbl(chkInv.CheckState) * 64 + CDbl(chkcolor1.CheckState) * 32 + CDbl(chkcol2.CheckState) * 16 + CDbl(txtboost.Text)))
 		End If
 		
 	End Sub

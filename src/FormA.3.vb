@@ -81,6 +81,9 @@ SaveFailed:
 	End Sub
 
 	Private Sub Command4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command4.Click
+		' Ride data may show the editor non-modally; that window is closed first, since a form that
+		' is shown cannot turn modal.
+		If Form2.DefInstance.Visible Then Form2.DefInstance.Close()
 		Form2.DefInstance.Text = "Editing " & CommonDialog1.FileName
 		' The dialog is modal, so the redraw below runs only after it closes and shows its edits.
 		Form2.DefInstance.ShowDialog()

@@ -44,9 +44,14 @@ Public Class EditorTests
         Add(&H63, 3)
         Assert.Equal({"02", "00", "06", "63", "04", "09", "2B", "0A", "FF"}, Names())
         Assert.Equal({0, 0, &H80, 0, &HA3, 0, 0, &H10, 0}, Flags())
+        ' The check boxes show the flags of the piece now selected.
+        Assert.Equal(Flags()(editor.List2.SelectedIndex) >= &H80, editor.chkLift.Checked)
         Add(&H1, 0)
         Assert.Equal("01", Names()(0))
         Assert.Equal({0, 0, 0, &H80, 0, &HA3}, Flags().Take(6))
+        ' With no piece selected on the right there is nothing to add before.
+        Add(&H1, -1)
+        Assert.Equal(10, Names().Length)
     End Sub
 
     <Fact>
@@ -55,6 +60,10 @@ Public Class EditorTests
         Raise(editor.List2, "OnDoubleClick", EventArgs.Empty)
         Assert.Equal({"02", "00", "04", "09", "2B", "0A", "FF"}, Names())
         Assert.Equal({0, 0, &HA3, 0, 0, &H10, 0}, Flags())
+        ' A double-click below the pieces, with none selected, removes nothing.
+        editor.List2.SelectedIndex = -1
+        Raise(editor.List2, "OnDoubleClick", EventArgs.Empty)
+        Assert.Equal(7, Names().Length)
     End Sub
 
     <Fact>

@@ -128,13 +128,14 @@ Public Class MainWindowTests
     <Fact>
     Public Sub EditOpensTheEditorModallyThenRedraws()
         Dim shownModal As Boolean
-        Dim firstPiece As String = Nothing
+        Dim firstPiece As String = Nothing, title As String = Nothing
         Dim path = TempFile(".TD4")
         WriteLiteralFile(path, trackdata)
         OpenThroughDialog(path)
         window.HScroll1.Value = 150
         Dim editAndClose = Sub() Answering(Sub() window.mnute.PerformClick(), other:=Sub(editor)
                                                                                          shownModal = editor.Modal
+                                                                                         title = editor.Text
                                                                                          firstPiece = CType(editor, Form2).List2.Items(0).ToString()
                                                                                          editor.Close()
                                                                                      End Sub)
@@ -147,6 +148,12 @@ Public Class MainWindowTests
         OpenThroughDialog(path)
         editAndClose()
         Assert.Equal("01 end station ", firstPiece)
+        ' With Ride data open, Edit takes its window over as the modal editor.
+        window.mnuRD.PerformClick()
+        shownModal = False
+        editAndClose()
+        Assert.True(shownModal)
+        Assert.Equal("Editing " & path, title)
     End Sub
 
     <Fact>
