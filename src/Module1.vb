@@ -41,7 +41,7 @@ Module Module1
     ''' <summary>
     ''' Counts vertices, not triangles; each triangle adds three.
     ''' </summary>
-    Public trianglecount As Short
+    Public trianglecount As Integer
     ''' <summary>
     ''' Each three consecutive vertices form one triangle.
     ''' </summary>
