@@ -148,7 +148,7 @@ Public Class MainWindowTests
         OpenThroughDialog(path)
         editAndClose()
         Assert.Equal("01 end station ", firstPiece)
-        ' With Ride data open, Edit takes its window over as the modal editor.
+        ' With Ride data open, Edit still opens the editor modally, titled for the file.
         window.mnuRD.PerformClick()
         shownModal = False
         editAndClose()
