@@ -4,7 +4,7 @@ Imports VB = Microsoft.VisualBasic
 Partial Friend Class FormA
     Inherits System.Windows.Forms.Form
 
-    Public Sub step_Renamed(ByRef distance As Double, ByRef rise As Double, ByRef bank As Double)
+    Public Sub drawStep(ByRef distance As Double, ByRef rise As Double, ByRef bank As Double)
         Dim pen1 As New System.Drawing.Pen(System.Drawing.Color.Red, 1)
         Dim pen2 As New System.Drawing.Pen(System.Drawing.Color.Blue, 1)
         Dim startx As Integer
@@ -73,7 +73,7 @@ Partial Friend Class FormA
         ' Rotating r times by angle / r turns the full angle, with r - 1 steps between.
         rotate(angle / r)
         For i = 1 To r - 1
-            step_Renamed(radius * System.Math.Abs(angle) / r, rise / r, bank)
+            drawStep(radius * System.Math.Abs(angle) / r, rise / r, bank)
             rotate(angle / r)
         Next i
 
@@ -88,57 +88,57 @@ Partial Friend Class FormA
         Dim q As Double = pi / 2
         Select Case piece
             Case &H0 To &H3, &H12 To &H15, &H34 To &H37, &H44, &H63, &H64, &H70 To &H72, &H75, &H78, &H84, &HAC, &HAD, &HB6, &HBB To &HBE, &HC7, &HC8, &HD3, &HD4
-                step_Renamed(1, 0, 0)
+                drawStep(1, 0, 0)
             Case &H20
-                step_Renamed(1, 0, -22.5)
+                drawStep(1, 0, -22.5)
             Case &H21
-                step_Renamed(1, 0, 22.5)
+                drawStep(1, 0, 22.5)
             Case &H4, &H45
-                step_Renamed(1, -0.5, 0)
+                drawStep(1, -0.5, 0)
             Case &H5, &H46, &H7C, &H80, &H82
-                step_Renamed(1, -2, 0)
+                drawStep(1, -2, 0)
             Case &H6, &H9, &H18 To &H1B, &H47, &H4A
-                step_Renamed(1, -0.25, 0)
+                drawStep(1, -0.25, 0)
             Case &H7, &H8, &H48, &H49
-                step_Renamed(1, -1.25, 0)
+                drawStep(1, -1.25, 0)
             Case &H3E, &H3F, &HC5
-                step_Renamed(1, -1, 0)
+                drawStep(1, -1, 0)
             Case &H43, &H7D, &H7E
-                step_Renamed(0, -1, 0)
+                drawStep(0, -1, 0)
             Case &HA, &H4B
-                step_Renamed(1, 0.5, 0)
+                drawStep(1, 0.5, 0)
             Case &HB, &H4C, &H81, &H83
-                step_Renamed(1, 2, 0)
+                drawStep(1, 2, 0)
             Case &HC, &HF, &H1C To &H1F, &H4D, &H50
-                step_Renamed(1, 0.25, 0)
+                drawStep(1, 0.25, 0)
             Case &HD, &HE, &H4E, &H4F
-                step_Renamed(1, 1.25, 0)
+                drawStep(1, 1.25, 0)
             Case &H40, &H41, &HC6, &HD7
-                step_Renamed(1, 1, 0)
+                drawStep(1, 1, 0)
             Case &H7F, &HD6
-                step_Renamed(0, 1, 0)
+                drawStep(0, 1, 0)
             Case &H8D, &H9E To &HA1, &HAA, &HAB
-                step_Renamed(Math.Sqrt(2), 0, 0)
+                drawStep(Math.Sqrt(2), 0, 0)
             Case &H8E
-                step_Renamed(Math.Sqrt(2), -0.5, 0)
+                drawStep(Math.Sqrt(2), -0.5, 0)
             Case &H8F
-                step_Renamed(Math.Sqrt(2), -2, 0)
+                drawStep(Math.Sqrt(2), -2, 0)
             Case &H90, &H93, &HA2 To &HA5
-                step_Renamed(Math.Sqrt(2), -0.25, 0)
+                drawStep(Math.Sqrt(2), -0.25, 0)
             Case &H91, &H92
-                step_Renamed(Math.Sqrt(2), -1.25, 0)
+                drawStep(Math.Sqrt(2), -1.25, 0)
             Case &H9A, &H9B
-                step_Renamed(Math.Sqrt(2), -1, 0)
+                drawStep(Math.Sqrt(2), -1, 0)
             Case &H94
-                step_Renamed(Math.Sqrt(2), 0.5, 0)
+                drawStep(Math.Sqrt(2), 0.5, 0)
             Case &H95
-                step_Renamed(Math.Sqrt(2), 2, 0)
+                drawStep(Math.Sqrt(2), 2, 0)
             Case &H96, &H99, &HA6 To &HA9
-                step_Renamed(Math.Sqrt(2), 0.25, 0)
+                drawStep(Math.Sqrt(2), 0.25, 0)
             Case &H97, &H98
-                step_Renamed(Math.Sqrt(2), 1.25, 0)
+                drawStep(Math.Sqrt(2), 1.25, 0)
             Case &H9C, &H9D
-                step_Renamed(Math.Sqrt(2), 1, 0)
+                drawStep(Math.Sqrt(2), 1, 0)
             Case &H10, &H51
                 turn(2.5, -q, 0, 0)
             Case &H11, &H52
@@ -223,10 +223,10 @@ Partial Friend Class FormA
                 turn(1.5, -q / 2, 0, 0)
             ' Half loops end higher or lower, facing back the way they came.
             Case &H38, &HB7, &HB8, &HBF
-                step_Renamed(1, -3, 0)
+                drawStep(1, -3, 0)
                 rotate(pi)
             Case &H39, &HB9, &HBA, &HC0
-                step_Renamed(1, 3, 0)
+                drawStep(1, 3, 0)
                 rotate(pi)
             Case &HD5
                 rotate(pi)

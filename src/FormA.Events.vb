@@ -89,7 +89,7 @@ SaveFailed:
 		Form2.DefInstance.ShowDialog()
 		' Closing a modal dialog only hides it; disposing it makes the next Edit load the track anew.
 		Form2.DefInstance.Dispose()
-        VScroll1_Scroll_Renamed(0)
+        redraw(0)
 	End Sub
 
 	Private Sub Command4_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Command4.MouseMove
@@ -110,7 +110,7 @@ SaveFailed:
 	End Sub
 
 	Private Sub FlatScrollBar1_Change()
-        VScroll1_Scroll_Renamed(0)
+        redraw(0)
 	End Sub
 
 	Private Sub FlatScrollBar2_Change()
@@ -150,40 +150,40 @@ SaveFailed:
 	End Sub
 
 	Private Sub HScroll1_Change(ByVal newScrollValue As Integer)
-        VScroll1_Scroll_Renamed(0)
+        redraw(0)
     End Sub
 
-    Private Sub HScroll1_Scroll_Renamed(ByVal newScrollValue As Integer)
-        VScroll1_Scroll_Renamed(0)
+    Private Sub HScroll1_ThumbTrack(ByVal newScrollValue As Integer)
+        redraw(0)
     End Sub
 
 	Private Sub HScroll2_Change(ByVal newScrollValue As Integer)
-        VScroll1_Scroll_Renamed(0)
+        redraw(0)
     End Sub
 
-    Private Sub HScroll2_Scroll_Renamed(ByVal newScrollValue As Integer)
-        VScroll1_Scroll_Renamed(0)
+    Private Sub HScroll2_ThumbTrack(ByVal newScrollValue As Integer)
+        redraw(0)
     End Sub
 
 	Private Sub HScroll3_Change(ByVal newScrollValue As Integer)
         ' This is a floating-point division, so a value of 0 gives Infinity rather than an error.
         ' A value of 10 gives 0.1, the default set on load.
         res = 1 / newScrollValue
-        VScroll1_Scroll_Renamed(0)
+        redraw(0)
     End Sub
 
-    Private Sub HScroll3_Scroll_Renamed(ByVal newScrollValue As Integer)
+    Private Sub HScroll3_ThumbTrack(ByVal newScrollValue As Integer)
         res = 1 / newScrollValue
-        VScroll1_Scroll_Renamed(0)
+        redraw(0)
     End Sub
 
 	Private Sub HScroll4_Change(ByVal newScrollValue As Integer)
-        HScroll4_Scroll_Renamed(newScrollValue)
+        HScroll4_ThumbTrack(newScrollValue)
     End Sub
 
-    Private Sub HScroll4_Scroll_Renamed(ByVal newScrollValue As Integer)
+    Private Sub HScroll4_ThumbTrack(ByVal newScrollValue As Integer)
         scaler = CInt(newScrollValue / 10)
-        VScroll1_Scroll_Renamed(0)
+        redraw(0)
     End Sub
 
 
@@ -209,17 +209,17 @@ SaveFailed:
 		midx = Int(Picture1.ClientRectangle.Width / 2)
 		midy = Int(Picture1.ClientRectangle.Height / 2)
 		' At least 1, so a picture narrower than 25 pixels still steps through its lines.
-		size_Renamed = System.Math.Max(1, CInt(Picture1.ClientRectangle.Width / 50))
+		gridsize = System.Math.Max(1, CInt(Picture1.ClientRectangle.Width / 50))
 
 		' Lines start half a cell from the centre, so the centre falls between two lines. A width
 		' of 500 gives cells of 10 and lines at midx plus or minus 5, 15, 25 and so on.
 		Dim canvas As System.Drawing.Graphics = Picture1.CreateGraphics()
-		For a = size_Renamed / 2 To midx Step size_Renamed
+		For a = gridsize / 2 To midx Step gridsize
             canvas.DrawLine(objpen, midx - a, 0, midx - a, Picture1.ClientRectangle.Height)
             canvas.DrawLine(objpen, midx + a, 0, midx + a, Picture1.ClientRectangle.Height)
 		Next a
 
-		For a = size_Renamed / 2 To midy Step size_Renamed
+		For a = gridsize / 2 To midy Step gridsize
             canvas.DrawLine(objpen, 0, midy - a, Picture1.ClientRectangle.Width, midy - a)
             canvas.DrawLine(objpen, 0, midy + a, Picture1.ClientRectangle.Width, midy + a)
 		Next a
@@ -289,7 +289,7 @@ SaveFailed:
 	End Sub
 
 	Private Sub VScroll1_Change(ByVal newScrollValue As Integer)
-        VScroll1_Scroll_Renamed(0)
+        redraw(0)
 	End Sub
 
 
@@ -298,7 +298,7 @@ SaveFailed:
     ''' VScroll1 and HScroll2 directly, so calls pass 0. It redraws the track but does not refill
     ''' List1.
     ''' </summary>
-    Private Sub VScroll1_Scroll_Renamed(ByVal newScrollValue As Integer)
+    Private Sub redraw(ByVal newScrollValue As Integer)
         trianglecount = 0
         dist = 0
         y = VScroll1.Value
@@ -329,11 +329,11 @@ SaveFailed:
     End Sub
 
     Private Sub VScroll2_Change(ByVal newScrollValue As Integer)
-        VScroll1_Scroll_Renamed(0)
+        redraw(0)
     End Sub
 
-    Private Sub VScroll2_Scroll_Renamed(ByVal newScrollValue As Integer)
-        VScroll1_Scroll_Renamed(0)
+    Private Sub VScroll2_ThumbTrack(ByVal newScrollValue As Integer)
+        redraw(0)
     End Sub
 
     Private Function circle1(ByRef x1 As Double, ByRef y1 As Double, ByRef z1 As Double, ByRef theta As Double) As points
@@ -372,7 +372,7 @@ SaveFailed:
         ' EndScroll, so they reach the _Change routine.
         Select Case eventArgs.Type
             Case System.Windows.Forms.ScrollEventType.ThumbTrack
-                HScroll1_Scroll_Renamed(eventArgs.NewValue)
+                HScroll1_ThumbTrack(eventArgs.NewValue)
             Case System.Windows.Forms.ScrollEventType.EndScroll
                 HScroll1_Change(eventArgs.NewValue)
         End Select
@@ -380,7 +380,7 @@ SaveFailed:
     Private Sub HScroll2_Scroll(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.ScrollEventArgs) Handles HScroll2.Scroll
         Select Case eventArgs.Type
             Case System.Windows.Forms.ScrollEventType.ThumbTrack
-                HScroll2_Scroll_Renamed(eventArgs.NewValue)
+                HScroll2_ThumbTrack(eventArgs.NewValue)
             Case System.Windows.Forms.ScrollEventType.EndScroll
                 HScroll2_Change(eventArgs.NewValue)
         End Select
@@ -388,7 +388,7 @@ SaveFailed:
     Private Sub HScroll3_Scroll(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.ScrollEventArgs) Handles HScroll3.Scroll
         Select Case eventArgs.Type
             Case System.Windows.Forms.ScrollEventType.ThumbTrack
-                HScroll3_Scroll_Renamed(eventArgs.NewValue)
+                HScroll3_ThumbTrack(eventArgs.NewValue)
             Case System.Windows.Forms.ScrollEventType.EndScroll
                 HScroll3_Change(eventArgs.NewValue)
         End Select
@@ -396,7 +396,7 @@ SaveFailed:
     Private Sub HScroll4_Scroll(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.ScrollEventArgs) Handles HScroll4.Scroll
         Select Case eventArgs.Type
             Case System.Windows.Forms.ScrollEventType.ThumbTrack
-                HScroll4_Scroll_Renamed(eventArgs.NewValue)
+                HScroll4_ThumbTrack(eventArgs.NewValue)
             Case System.Windows.Forms.ScrollEventType.EndScroll
                 HScroll4_Change(eventArgs.NewValue)
         End Select
@@ -404,7 +404,7 @@ SaveFailed:
     Private Sub VScroll1_Scroll(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.ScrollEventArgs) Handles VScroll1.Scroll
         Select Case eventArgs.Type
             Case System.Windows.Forms.ScrollEventType.ThumbTrack
-                VScroll1_Scroll_Renamed(eventArgs.NewValue)
+                redraw(eventArgs.NewValue)
             Case System.Windows.Forms.ScrollEventType.EndScroll
                 VScroll1_Change(eventArgs.NewValue)
         End Select
@@ -412,7 +412,7 @@ SaveFailed:
     Private Sub VScroll2_Scroll(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.ScrollEventArgs) Handles VScroll2.Scroll
         Select Case eventArgs.Type
             Case System.Windows.Forms.ScrollEventType.ThumbTrack
-                VScroll2_Scroll_Renamed(eventArgs.NewValue)
+                VScroll2_ThumbTrack(eventArgs.NewValue)
             Case System.Windows.Forms.ScrollEventType.EndScroll
                 VScroll2_Change(eventArgs.NewValue)
         End Select

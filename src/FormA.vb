@@ -16,7 +16,7 @@ Friend Partial Class FormA
 	Private slope As Double
 	Private description As String
 	Private type1 As Integer
-	Private size_Renamed As Integer
+	Private gridsize As Integer
 	Private res As Double
 	Private x As Double
 	Private y As Double
