@@ -34,7 +34,7 @@ Partial Friend Class FormA
         ' One cross-tie per whole unit of accumulated distance; the remainder carries into the
         ' next call.
         Do While dist >= 1
-            canvas.DrawLine(pen1, endx + CInt(scaler * Math.Sin(-direction) * Math.Cos(CDbl(bank) * pi / 180) / 4), endy + CInt(scaler * Math.Cos(direction) * Math.Cos(CDbl(bank) * pi / 180) / 4 * Math.Cos(VScroll2.Value / 100)) + CInt(scaler * Math.Sin(CDbl(bank) * pi / 180) * Math.Sin(VScroll2.Value / 100) / 4), endx + CInt(scaler * -Math.Sin(-direction) * Math.Cos(CDbl(bank) * pi / 180) / 4), endy + CInt(scaler * -Math.Cos(direction) * Math.Cos(CDbl(bank) * pi / 180) / 4 * Math.Cos(VScroll2.Value / 100)) + CInt(scaler * -Math.Sin(CDbl(bank) * pi / 180) * Math.Sin(VScroll2.Value / 100) / 4))
+            canvas.DrawLine(pen1, endx + CInt(scaler * Math.Sin(-direction) * Math.Cos(bank * pi / 180) / 4), endy + CInt(scaler * Math.Cos(direction) * Math.Cos(bank * pi / 180) / 4 * Math.Cos(VScroll2.Value / 100)) + CInt(scaler * Math.Sin(bank * pi / 180) * Math.Sin(VScroll2.Value / 100) / 4), endx + CInt(scaler * -Math.Sin(-direction) * Math.Cos(bank * pi / 180) / 4), endy + CInt(scaler * -Math.Cos(direction) * Math.Cos(bank * pi / 180) / 4 * Math.Cos(VScroll2.Value / 100)) + CInt(scaler * -Math.Sin(bank * pi / 180) * Math.Sin(VScroll2.Value / 100) / 4))
             dist = dist - 1
             sup = sup + 1
         Loop
@@ -63,7 +63,6 @@ Partial Friend Class FormA
     Public Sub turn(ByRef radius As Double, ByRef angle As Double, ByRef rise As Double, ByRef bank As Double)
         Dim i As Integer
         Dim frac As Double
-        Dim fracrise As Double
 
         frac = System.Math.Abs(radius * angle)
 
@@ -260,7 +259,7 @@ Error1:
     End Sub
     Sub rleuncompress()
 
-        Dim i, j, k As Object
+        Dim i, j As Object
         Dim buffer As Integer
         buffer = 0
         Dim entry As Byte

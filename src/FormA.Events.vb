@@ -7,12 +7,6 @@ Partial Friend Class FormA
 	Inherits System.Windows.Forms.Form
 
 	Private Sub Command1_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Command1.MouseMove
-		' This converts .NET flags to the old numbering: Left &H100000 gives 1, Right 2, Middle 4;
-		' Shift &H10000 gives 1, Control 2, Alt 4. Only the hint text is used.
-		Dim Button As Short = eventArgs.Button \ &H100000
-		Dim Shift As Short = System.Windows.Forms.Control.ModifierKeys \ &H10000
-		Dim mouseX As Single = eventArgs.X
-		Dim mouseY As Single = eventArgs.Y
 		Label1.Text = "Open track file"
 	End Sub
 
@@ -46,10 +40,6 @@ Partial Friend Class FormA
     End Sub
 
 	Private Sub Command2_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Command2.MouseMove
-		Dim Button As Short = eventArgs.Button \ &H100000
-		Dim Shift As Short = System.Windows.Forms.Control.ModifierKeys \ &H10000
-		Dim mouseX As Single = eventArgs.X
-		Dim mouseY As Single = eventArgs.Y
 		Label1.Text = "Redraw track"
 	End Sub
 
@@ -60,23 +50,18 @@ Partial Friend Class FormA
         ' The writer gets a separate 8058-byte copy of bytes 0 to 8057, so nothing it does to its
         ' array reaches trackdata.
         Dim temparray(8057) As Byte
-        Dim x As Long
-        For x = 0 To 8057
-            temparray(x) = trackdata(x)
-        Next x
-        Dim fileName As String = CommonDialog1.FileName
+        Dim i As Long
+        For i = 0 To 8057
+            temparray(i) = trackdata(i)
+        Next i
         On Error GoTo SaveFailed
-        writeRLEFile(fileName, temparray)
+        writeRLEFile(CommonDialog1.FileName, temparray)
         Exit Sub
 SaveFailed:
         MsgBox("Track file not saved: " & Err.Description, MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation)
     End Sub
 
 	Private Sub Command3_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Command3.MouseMove
-		Dim Button As Short = eventArgs.Button \ &H100000
-		Dim Shift As Short = System.Windows.Forms.Control.ModifierKeys \ &H10000
-		Dim mouseX As Single = eventArgs.X
-		Dim mouseY As Single = eventArgs.Y
 		Label1.Text = "Save track file"
 	End Sub
 
@@ -93,10 +78,6 @@ SaveFailed:
 	End Sub
 
 	Private Sub Command4_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Command4.MouseMove
-		Dim Button As Short = eventArgs.Button \ &H100000
-		Dim Shift As Short = System.Windows.Forms.Control.ModifierKeys \ &H10000
-		Dim mouseX As Single = eventArgs.X
-		Dim mouseY As Single = eventArgs.Y
 		Label1.Text = "Edit track file"
 	End Sub
 
@@ -189,7 +170,7 @@ SaveFailed:
 
 	Private Sub List1_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles List1.SelectedIndexChanged
         ' Selecting a piece turns the grid on for the next redraw.
-        Check1.CheckState = 1
+        Check1.CheckState = System.Windows.Forms.CheckState.Checked
         ' The label shows the selected piece's byte offset; its flag byte is the next one. Index 3
         ' gives offset 202 and flags at 203, or 62 and 63 when the list was read from byte 56.
         Dim first As Integer = IIf(Option2.Checked, 196, 56)
@@ -279,9 +260,7 @@ SaveFailed:
 		Timer1.Cls()
 		Timer1.Cls()
 		Timer1.Cls()
-		Dim dotSize As Integer
 		Dim c As points
-		dotSize = 10
 		direction = direction + 0.1
 		c = circle1(x2, y2, z2, direction)
 		Picture1.ForeColor = System.Drawing.Color.Black
@@ -305,7 +284,7 @@ SaveFailed:
         ' HScroll2 is in hundredths of a radian, e.g. 157 gives 1.57.
         direction = HScroll2.Value / 100
         Picture1.CreateGraphics().Clear(System.Drawing.Color.White)
-        If Check1.CheckState = 1 Then drawGrid()
+        If Check1.CheckState = System.Windows.Forms.CheckState.Checked Then drawGrid()
         x = HScroll1.Value
         z = 0
         ' This must come after drawGrid, which sets midx and midy to the picture centre for its
@@ -340,12 +319,6 @@ SaveFailed:
 		Dim psi As Double
 		Dim fai As Double
 		Dim c As points
-		Dim d As Double
-		Dim r As Double
-		Dim f As Double
-		Dim t As Double
-		r = 1
-		t = 1
         If z1 = 0 Then
             psi = 0
             fai = 0
@@ -360,8 +333,6 @@ SaveFailed:
 		psi = psi + System.Math.PI / 2
 		fai = fai + System.Math.PI / 2
 
-		d = System.Math.Sin(psi)
-		f = System.Math.Sin(fai)
         c.x = System.Math.Sin(psi) * System.Math.Cos(theta)
         c.y = System.Math.Sin(fai) * System.Math.Sin(theta)
         c.z = System.Math.Cos(psi) * System.Math.Cos(theta) + System.Math.Cos(fai) * System.Math.Sin(theta)
