@@ -30,7 +30,7 @@ Friend Class Form2
 			' Packs the flags into one byte: Lift 128, Inverted 64, Color 1-3 32, Color 2-3 16,
 			' plus the brake/booster value in the low four bits. E.g. Lift, Color 1-3 and boost 3
 			' give 128 + 32 + 3 = 163.
-			VB6.SetItemData(List2, List2.SelectedIndex, CInt(CDbl(chkLift.CheckState) * 128 + CDbl(chkInv.CheckState) * 64 + CDbl(chkcolor1.CheckState) * 32 + CDbl(chkcol2.CheckState) * 16 + CDbl(txtboost.Text)))
+			VB6.SetItemData(List2, List2.SelectedIndex, CInt(chkLift.CheckState * 128 + chkInv.CheckState * 64 + chkcolor1.CheckState * 32 + chkcol2.CheckState * 16 + CDbl(txtboost.Text)))
 		End If
 		
 	End Sub
@@ -38,7 +38,7 @@ Friend Class Form2
 	Private Sub chkcolor1_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkcolor1.CheckStateChanged
 		
 		If List2.SelectedIndex <> System.Windows.Forms.ListBox.NoMatches Then
-			VB6.SetItemData(List2, List2.SelectedIndex, CInt(CDbl(chkLift.CheckState) * 128 + CDbl(chkInv.CheckState) * 64 + CDbl(chkcolor1.CheckState) * 32 + CDbl(chkcol2.CheckState) * 16 + CDbl(txtboost.Text)))
+			VB6.SetItemData(List2, List2.SelectedIndex, CInt(chkLift.CheckState * 128 + chkInv.CheckState * 64 + chkcolor1.CheckState * 32 + chkcol2.CheckState * 16 + CDbl(txtboost.Text)))
 		End If
 		
 	End Sub
@@ -46,7 +46,7 @@ Friend Class Form2
 	Private Sub chkInv_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkInv.CheckStateChanged
 		
 		If List2.SelectedIndex <> System.Windows.Forms.ListBox.NoMatches Then
-			VB6.SetItemData(List2, List2.SelectedIndex, CInt(CDbl(chkLift.CheckState) * 128 + CDbl(chkInv.CheckState) * 64 + CDbl(chkcolor1.CheckState) * 32 + CDbl(chkcol2.CheckState) * 16 + CDbl(txtboost.Text)))
+			VB6.SetItemData(List2, List2.SelectedIndex, CInt(chkLift.CheckState * 128 + chkInv.CheckState * 64 + chkcolor1.CheckState * 32 + chkcol2.CheckState * 16 + CDbl(txtboost.Text)))
 		End If
 		
 	End Sub
@@ -54,7 +54,7 @@ Friend Class Form2
 	Private Sub chkLift_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkLift.CheckStateChanged
 		
 		If List2.SelectedIndex <> System.Windows.Forms.ListBox.NoMatches Then
-			VB6.SetItemData(List2, List2.SelectedIndex, CInt(CDbl(chkLift.CheckState) * 128 + CDbl(chkInv.CheckState) * 64 + CDbl(chkcolor1.CheckState) * 32 + CDbl(chkcol2.CheckState) * 16 + CDbl(txtboost.Text)))
+			VB6.SetItemData(List2, List2.SelectedIndex, CInt(chkLift.CheckState * 128 + chkInv.CheckState * 64 + chkcolor1.CheckState * 32 + chkcol2.CheckState * 16 + CDbl(txtboost.Text)))
 		End If
 		
 	End Sub
@@ -68,27 +68,27 @@ Friend Class Form2
 		trackdata(6) = CByte(Combo3.SelectedIndex)
 		trackdata(0) = CByte(Combo1.SelectedIndex)
 		trackdata(1) = CByte(Combo2.SelectedIndex)
-		Dim tempApp As Object
-		For tempApp = 0 To List2.Items.Count - 1
+		Dim piece As Integer
+		For piece = 0 To List2.Items.Count - 1
 			' The piece type is read back from the two hex digits that start the list text, e.g.
 			' "63 brakes " gives &H63 = 99.
-			trackdata((2) * tempApp + 196) = CByte("&H" & Microsoft.VisualBasic.Left(VB6.GetItemString(List2, CInt(tempApp)), 2))
-			trackdata((2) * tempApp + 196 + 1) = CByte(VB6.GetItemData(List2, CInt(tempApp)))
-		Next tempApp
+			trackdata(2 * piece + 196) = CByte("&H" & Microsoft.VisualBasic.Left(VB6.GetItemString(List2, piece), 2))
+			trackdata(2 * piece + 196 + 1) = CByte(VB6.GetItemData(List2, piece))
+		Next piece
 		MsgBox(VB6.GetItemString(List2, List2.Items.Count - 1))
-		MsgBox(trackdata((2) * List2.Items.Count + 196 - 1))
+		MsgBox(trackdata(2 * List2.Items.Count + 196 - 1))
 		
 	End Sub
 	
 	Private Sub Form2_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
-		Dim tempApp As Object
+		Dim offset As Integer
 		' Pieces start at byte 196 as two bytes each, type then flags. The 255 entry is added
 		' before the loop stops, so the end marker stays in the list.
-		For tempApp = 196 To 8057 Step 2
-			List2.Items.Add(VB6.GetItemString(List1, CInt(trackdata(tempApp))))
-			VB6.SetItemData(List2, List2.Items.Count - 1, CInt(trackdata(tempApp + 1)))
-			If trackdata(tempApp) = 255 Then Exit For
-		Next tempApp
+		For offset = 196 To 8057 Step 2
+			List2.Items.Add(VB6.GetItemString(List1, trackdata(offset)))
+			VB6.SetItemData(List2, List2.Items.Count - 1, trackdata(offset + 1))
+			If trackdata(offset) = 255 Then Exit For
+		Next offset
 		' The stored byte is used directly as the list position.
 		Combo1.SelectedIndex = trackdata(0)
 		Combo2.SelectedIndex = trackdata(1)
@@ -129,17 +129,17 @@ Friend Class Form2
 		' Low four bits give the brake/booster value, 0 to 15. E.g. bits 1,0,1,1 give 8 + 2 + 1 =
 		' 11. It is set first, since each check box below stores the flags with it.
 		txtboost.Text = CStr(8 * pieceBits.E + 4 * pieceBits.F + 2 * pieceBits.G + pieceBits.H)
-		chkLift.CheckState = CShort(pieceBits.a)
-		chkInv.CheckState = CShort(pieceBits.b)
-		chkcolor1.CheckState = CShort(pieceBits.C)
-		chkcol2.CheckState = CShort(pieceBits.D)
+		chkLift.CheckState = pieceBits.a
+		chkInv.CheckState = pieceBits.b
+		chkcolor1.CheckState = pieceBits.C
+		chkcol2.CheckState = pieceBits.D
 		
 	End Sub
 	
 	Private Sub UpDown1_Change()
 		
 		If List2.SelectedIndex <> System.Windows.Forms.ListBox.NoMatches Then
-			VB6.SetItemData(List2, List2.SelectedIndex, CInt(CDbl(chkLift.CheckState) * 128 + CDbl(chkInv.CheckState) * 64 + CDbl(chkcolor1.CheckState) * 32 + CDbl(chkcol2.CheckState) * 16 + CDbl(txtboost.Text)))
+			VB6.SetItemData(List2, List2.SelectedIndex, CInt(chkLift.CheckState * 128 + chkInv.CheckState * 64 + chkcolor1.CheckState * 32 + chkcol2.CheckState * 16 + CDbl(txtboost.Text)))
 		End If
 		
 	End Sub
