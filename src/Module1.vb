@@ -72,10 +72,10 @@ Module Module1
                     RegQueryStringValue = Left(strBuffer, InStr(1, strBuffer, Chr(0)) - 1)
                 End If
             ElseIf lValueType = REG_BINARY Then
-                Dim strValue As Short
-                lResult = RegQueryValueEx(hKey, strValueName, 0, 0, strValue, lDataBufferSize)
+                Dim intValue As Short
+                lResult = RegQueryValueEx(hKey, strValueName, 0, 0, intValue, lDataBufferSize)
                 If lResult = 0 Then
-                    RegQueryStringValue = CStr(strValue)
+                    RegQueryStringValue = CStr(intValue)
                 End If
             End If
         End If

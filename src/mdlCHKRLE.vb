@@ -50,7 +50,7 @@ Module mdlCHKRLE
 		
 		' finalises checksum according to file type
 		
-		Dim int As Short
+		Dim intCarry As Short
 		Dim intTemp As Integer
 		
 		' The type is taken from the file name's extension and matched without regard to case. Any
@@ -65,15 +65,15 @@ Module mdlCHKRLE
 				intTemp = 0
 		End Select
 		
-		int = 0
-		Dim sum As Short
+		intCarry = 0
+		Dim intByte As Short
 		' Adds the type constant to the checksum modulo 2^32, byte by byte with carry. SV4 adds
-		' 108156 (0x0001A67C) and TD4 subtracts it. int stays within 0 to 511, and a carry out of
-		' element 4 is dropped.
-		For sum = 1 To 4
-			int = int + mintChecksum(sum) + (intTemp And &HFF)
-			mintChecksum(sum) = int And &HFFS
-			int = int \ &H100S
+		' 108156 (0x0001A67C) and TD4 subtracts it. intCarry stays within 0 to 511, and a carry out
+		' of element 4 is dropped.
+		For intByte = 1 To 4
+			intCarry = intCarry + mintChecksum(intByte) + (intTemp And &HFF)
+			mintChecksum(intByte) = intCarry And &HFFS
+			intCarry = intCarry \ &H100S
 			' Masking off the low byte first makes the division an exact shift, also for the
 			' negative TD4 constant.
 			intTemp = (intTemp And &HFFFFFF00) \ &H100
@@ -155,10 +155,10 @@ Module mdlCHKRLE
 	
 	Public Sub readRLEFile(ByRef strFileName As String, ByRef bytDecoded() As Byte, ByRef intOutCount As Short)
 		
-		Dim bytCount As New Byte
-		Dim bytCount1 As New Byte
-		Dim bytCount2 As New Byte
-		Dim bytCount3 As New Byte
+		Dim bytChecksum1 As Byte
+		Dim bytChecksum2 As Byte
+		Dim bytChecksum3 As Byte
+		Dim bytChecksum4 As Byte
 		Dim bytData As New Byte
 		Dim intInCount As Integer
 		locat = 0
@@ -216,7 +216,7 @@ Module mdlCHKRLE
 		chkFinal(type) ' use this to set the checksums
 		
 		' get the checksum and throw it away
-		chkOutput(bytCount, bytCount1, bytCount2, bytCount3)
+		chkOutput(bytChecksum1, bytChecksum2, bytChecksum3, bytChecksum4)
 		bytVal = getByt(intInCount)
 		bytVal = getByt(intInCount)
 		bytVal = getByt(intInCount)
@@ -228,10 +228,10 @@ Module mdlCHKRLE
 	
 	Public Sub writeRLEFile(ByRef strFileName As String, ByRef bytToEncode() As Byte)
 		
-		Dim bytCount As New Byte
-		Dim bytCount1 As New Byte
-		Dim bytCount2 As New Byte
-		Dim bytCount3 As New Byte
+		Dim bytChecksum1 As Byte
+		Dim bytChecksum2 As Byte
+		Dim bytChecksum3 As Byte
+		Dim bytChecksum4 As Byte
 		' Only elements 1 to 126 are used. This caps a literal or repeat run at 125 bytes, so
 		' control bytes stay within -124 to 124.
 		Dim bytTemp(126) As Byte
@@ -372,14 +372,14 @@ Module mdlCHKRLE
 		' decoded data.
 		chkFinal(type) ' use this to set the checksums
         
-		chkOutput(bytCount, bytCount1, bytCount2, bytCount3)
+		chkOutput(bytChecksum1, bytChecksum2, bytChecksum3, bytChecksum4)
 
 		' Writes the low byte first. These writes also feed the checksum, but it is not used
 		' again.
-		putByt(bytCount)
-		putByt(bytCount1)
-		putByt(bytCount2)
-		putByt(bytCount3)
+		putByt(bytChecksum1)
+		putByt(bytChecksum2)
+		putByt(bytChecksum3)
+		putByt(bytChecksum4)
 		
 		FileClose(mintFileNum)
 		
