@@ -1,4 +1,4 @@
-' Jobs 12-16: the track editor dialog, opened from Options > Ride data over the sample track.
+' The track editor dialog, opened from Options > Ride data over the sample track.
 Public Class EditorTests
     Implements IDisposable
 

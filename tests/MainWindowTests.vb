@@ -1,4 +1,4 @@
-' Jobs 1-11: the main window, driven through its controls and menus.
+' The main window, driven through its controls and menus.
 Public Class MainWindowTests
     Implements IDisposable
 
